@@ -3,7 +3,20 @@ Imports System.Text
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub first(sender As Object, e As System.EventArgs)
+    ' The modlist.txt table, 1-based; rows numofmod + 1 to numofmod + 5 are A, C, G, T and U.
+    Friend modb() As modbase
+    Friend numofmod As Integer
+    Friend strBuffer As New StringBuilder
+    ' Element masses: index 0 monoisotopic, index 1 average.
+    Friend mwC() As Decimal = {12D, 12.0107D}
+    Friend mwH() As Decimal = {1.00782503207D, 1.00794D}
+    Friend mwN() As Decimal = {14.0030740048D, 14.0067D}
+    Friend mwO() As Decimal = {15.99491461956D, 15.9994D}
+    Friend mwP() As Decimal = {30.97376163D, 30.973762D}
+    Friend mwS() As Decimal = {31.972071D, 32.065D}
+    Friend mwSe() As Decimal = {79.9165213D, 78.96D}
+
+    Private Sub first(sender As Object, e As System.EventArgs) Handles MyBase.Load
         ' The saved radio choice decides which of CheckBox5 and CheckBox6 is usable.
         If My.Settings.checkedradio Then
             RadioButton14.Checked = True
@@ -465,7 +478,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub crlf_rem(sender As Object, e As System.EventArgs) Handles Button4.Click
-        TextBox1.Text = TextBox1.Text.Replace(vbCrLf, "")
+        TextBox1.Text = TextBox1.Text.Replace(vbCrLf, "").Replace(vbLf, "")
     End Sub
 
     Private Sub complement_1(sender As Object, e As System.EventArgs) Handles Button5.Click
@@ -756,6 +769,19 @@ Partial Public Class Form1
             strbuf = str1.Substring(int_from - 1)
         Else
             strbuf = str1.Substring(int_from - 1, int_to)
+        End If
+        TextBox7.Text += strbuf + vbCrLf
+    End Sub
+
+    Private Sub extract_search(ByVal str1 As String, ByVal k As Integer)
+        Dim strbuf As String = ""
+        Dim int_to As Integer = CInt(NumericUpDown2.Value)
+        Dim int_from As Integer = str1.IndexOf(TextBox5.Text.ToUpper.Replace(" ", "").Replace("-", ""), StringComparison.Ordinal)
+
+        ' The part starts where the searched text first occurs and is int_to long or runs to the
+        ' line's end. A line without the text gives an empty line.
+        If int_from >= 0 Then
+            strbuf = str1.Substring(int_from, Math.Min(int_to, str1.Length - int_from))
         End If
         TextBox7.Text += strbuf + vbCrLf
     End Sub

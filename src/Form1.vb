@@ -13,7 +13,7 @@ Partial Public Class Form1
     Friend mwN() As Decimal = {14.0030740048D, 14.0067D}
     Friend mwO() As Decimal = {15.99491461956D, 15.9994D}
     Friend mwP() As Decimal = {30.97376163D, 30.973762D}
-    Friend mwS() As Decimal = {31.972071D, 32.065D}
+    Friend mwS() As Decimal = {31.97207100D, 32.065D}
     Friend mwSe() As Decimal = {79.9165213D, 78.96D}
 
     Private Sub first(sender As Object, e As System.EventArgs) Handles MyBase.Load
@@ -784,6 +784,95 @@ Partial Public Class Form1
             strbuf = str1.Substring(int_from, Math.Min(int_to, str1.Length - int_from))
         End If
         TextBox7.Text += strbuf + vbCrLf
+    End Sub
+
+    Private Sub modlist_show(sender As Object, e As System.EventArgs) Handles 読み込んだ修飾塩基リストToolStripMenuItem.Click
+        Dialog1.ShowDialog()
+    End Sub
+
+    Private Sub save_button(sender As Object, e As System.EventArgs) Handles Button13.Click, Button18.Click, Button21.Click
+        Dim strbuf As String
+
+        ' Each page's save button writes that page's output box.
+        If sender Is Button13 Then
+            strbuf = TextBox4.Text
+        ElseIf sender Is Button18 Then
+            strbuf = TextBox11.Text
+        Else
+            strbuf = TextBox13.Text
+        End If
+
+        If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            System.IO.File.WriteAllText(SaveFileDialog1.FileName, strbuf)
+        End If
+    End Sub
+
+    Private Sub digest_button(sender As Object, e As System.EventArgs) Handles Button15.Click
+        Dim i As Integer
+        Dim strCutBase As String
+
+        ' RNase T1 cuts after G, RNase A after C and U.
+        If RadioButton12.Checked Then
+            strCutBase = "G"
+        Else
+            strCutBase = "[CU]"
+        End If
+
+        strBuffer.Length = 0
+        If RadioButton14.Checked Then
+            strBuffer.AppendLine("name	position	length	Base comp.	mono	average	sequence")
+        Else
+            strBuffer.AppendLine("name	5'	3'	from	to	sequence")
+        End If
+
+        readfasta(TextBox10.Text)
+        For i = 1 To RNAseq_num
+            If RadioButton14.Checked Then
+                cutDNA2(strCutBase, RNAseq(1, i), RNAseq(0, i), True)
+                If CheckBox5.Checked Then cutDNA2(strCutBase, compleTranscript(RNAseq(1, i)), RNAseq(0, i), False)
+            Else
+                cutRNA(strCutBase, RNAseq(1, i), RNAseq(0, i), True)
+            End If
+        Next
+
+        TextBox11.Text = strBuffer.ToString
+    End Sub
+
+    Private Sub mode_change(sender As Object, e As System.EventArgs) Handles RadioButton14.CheckedChanged
+        ' RadioButton14 and RadioButton15 are the only two choices, so RNA mode is Not RadioButton14.
+        CheckBox5.Enabled = RadioButton14.Checked
+        CheckBox6.Enabled = Not RadioButton14.Checked
+        My.Settings.checkedradio = RadioButton14.Checked
+    End Sub
+
+    Private Sub clear_digest(sender As Object, e As System.EventArgs) Handles Button16.Click
+        TextBox10.Clear()
+        TextBox11.Clear()
+    End Sub
+
+    Private Sub clear_comple(sender As Object, e As System.EventArgs) Handles Button20.Click
+        TextBox12.Clear()
+        TextBox13.Clear()
+    End Sub
+
+    Private Sub copy_button(sender As Object, e As System.EventArgs) Handles Button17.Click
+        If TextBox11.Text.Length > 0 Then Clipboard.SetText(TextBox11.Text)
+    End Sub
+
+    Private Sub compleFasta_button(sender As Object, e As System.EventArgs) Handles Button19.Click
+        Dim i As Integer
+        Dim sb As New StringBuilder
+
+        readfasta(TextBox12.Text)
+        For i = 1 To RNAseq_num
+            sb.AppendLine(">" & RNAseq(0, i))
+            If CheckBox7.Checked Then
+                sb.AppendLine(compleTranscript(RNAseq(1, i)).Replace("U", "T"))
+            Else
+                sb.AppendLine(compleTranscript(RNAseq(1, i)))
+            End If
+        Next
+        TextBox13.Text = sb.ToString
     End Sub
 
 End Class

@@ -1,7 +1,7 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
-' Pages 1 and 4, and the load of modlist.txt, through Form1's default instance as the program runs it.
-Public Class Page1Tests
+' The load of modlist.txt and page 1, through Form1's default instance as the program runs it.
+Public Class ConversionTests
     Private ReadOnly f As modbase.Form1 = modbase.My.MyProject.Forms.Form1
 
     Public Sub New()
@@ -68,19 +68,5 @@ Public Class Page1Tests
         Assert.Equal("ACGT" & vbCrLf & "TT" & vbCrLf, f.TextBox2.Text)
         f.Button8.PerformClick()
         Assert.Equal("ACGU" & vbCrLf & "UU" & vbCrLf, f.TextBox2.Text)
-    End Sub
-
-    <Fact>
-    Public Sub LnaAndEnaMasses()
-        f.TabControl1.SelectedTab = f.TabPage4
-        f.TextBox8.Text = "ACg" & vbLf & "AX"
-        f.Button14.PerformClick()
-        Dim rows() As String = f.TextBox9.Text.Split({vbCrLf}, StringSplitOptions.None)
-        Assert.StartsWith("1" & vbTab & "A1C1g1" & vbTab & "LNA2" & vbTab & "C32H39N13O17P2" & vbTab, rows(1))
-        Assert.Equal("2 undefined character", rows(2))
-        f.RadioButton11.PerformClick()
-        f.Button14.PerformClick()
-        f.RadioButton10.PerformClick()
-        Assert.StartsWith("1" & vbTab & "A1C1g1" & vbTab & "ENA2" & vbTab & "C34H43N13O17P2" & vbTab, f.TextBox9.Text.Split({vbCrLf}, StringSplitOptions.None)(1))
     End Sub
 End Class

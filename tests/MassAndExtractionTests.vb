@@ -1,5 +1,5 @@
-' Pages 2 and 3: element formula and masses, extraction.
-Public Class Page2Tests
+' Pages 2 to 4: element formula and masses, extraction, LNA/ENA masses.
+Public Class MassAndExtractionTests
     Private ReadOnly f As modbase.Form1 = modbase.My.MyProject.Forms.Form1
 
     Public Sub New()
@@ -66,5 +66,19 @@ Public Class Page2Tests
         f.Button9.PerformClick()
         f.RadioButton8.PerformClick()
         Assert.Equal("UAC" & vbCrLf & "UA" & vbCrLf & vbCrLf, f.TextBox7.Text)
+    End Sub
+
+    <Fact>
+    Public Sub LnaAndEnaMasses()
+        f.TabControl1.SelectedTab = f.TabPage4
+        f.TextBox8.Text = "ACg" & vbLf & "AX"
+        f.Button14.PerformClick()
+        Dim r() As String = f.TextBox9.Text.Split({vbCrLf}, StringSplitOptions.None)
+        Assert.StartsWith("1" & vbTab & "A1C1g1" & vbTab & "LNA2" & vbTab & "C32H39N13O17P2" & vbTab, r(1))
+        Assert.Equal("2 undefined character", r(2))
+        f.RadioButton11.PerformClick()
+        f.Button14.PerformClick()
+        f.RadioButton10.PerformClick()
+        Assert.StartsWith("1" & vbTab & "A1C1g1" & vbTab & "ENA2" & vbTab & "C34H43N13O17P2" & vbTab, f.TextBox9.Text.Split({vbCrLf}, StringSplitOptions.None)(1))
     End Sub
 End Class

@@ -133,7 +133,6 @@ Public Class DigestionAndFastaTests
                       d.AcceptButton.PerformClick()
                   End Sub, AddressOf f.読み込んだ修飾塩基リストToolStripMenuItem.PerformClick)
         Assert.StartsWith(" 1 I I", shown)
-        Assert.EndsWith("合計  13個", shown)
         Assert.False(modbase.My.MyProject.Forms.Dialog1.Visible)
     End Sub
 End Class

@@ -42,10 +42,10 @@ Module Module1
                     RNAseq(1, l) = sb.ToString
                     sb.Length = 0
                     ' Text before the first header becomes its own unnamed entry 1. Without such
-                    ' text, the first header reuses entry 1. Input with no header ends as one
-                    ' entry with no name.
+                    ' text, the first header reuses entry 1 and the next header starts entry 2.
+                    ' Input with no header ends as one entry with no name.
                     If l = 1 Then 'first time
-                        If Not String.IsNullOrEmpty(RNAseq(1, l)) Then 'sequence exsits
+                        If Not String.IsNullOrEmpty(RNAseq(1, l)) OrElse RNAseq(0, l) IsNot Nothing Then 'sequence or name exsits
                             l = l + 1
                         End If
                     Else
@@ -296,20 +296,21 @@ Module Module1
                     Form1.strBuffer.Append(""""c)
                     Form1.strBuffer.Append(vbTab)
                     Form1.strBuffer.Append(""""c)
-                    strBuffer1 = strBuffer1.Replace("""", """""")
-                    Form1.strBuffer.Append(strBuffer1)
+                    Form1.strBuffer.Append(strBuffer1.Replace("""", """"""))
                     Form1.strBuffer.AppendLine(""""c)
                 End If
                 'add duplex
                 If Form1.CheckBox6.Checked AndAlso k - l >= m AndAlso j > l Then
                     ' The duplex row joins the previous fragment to this one, from l + 1 to k. It
-                    ' reuses this fragment's L1. j > l skips the first fragment. The previous
-                    ' fragment is joined even if it was too short to be written.
+                    ' reuses this fragment's L1, which is set here too when this fragment was too
+                    ' short to be written. j > l skips the first fragment. The previous fragment is
+                    ' joined even if it was too short to be written.
                     If l = 0 Then
                         L0 = 1
                     Else
                         L0 = 0
                     End If
+                    If k = strSeq1.Length Then L1 = 1
                     Form1.strBuffer.Append(""""c)
                     Form1.strBuffer.Append(strName)
                     Form1.strBuffer.Append(""""c)
@@ -331,8 +332,7 @@ Module Module1
                     Form1.strBuffer.Append(""""c)
                     Form1.strBuffer.Append(vbTab)
                     Form1.strBuffer.Append(""""c)
-                    strBuffer1 = strBuffer1.Replace("""", """""")
-                    Form1.strBuffer.Append(strBuffer2 & strBuffer1)
+                    Form1.strBuffer.Append((strBuffer2 & strBuffer1).Replace("""", """"""))
                     Form1.strBuffer.AppendLine(""""c)
                 End If
                 ' l must take j before j moves on. For "AGCGU" cut at G, the rows are 1-2, 3-4,

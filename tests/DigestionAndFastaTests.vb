@@ -51,6 +51,12 @@ Public Class DigestionAndFastaTests
                      Row("x", "1", "0", "1", "2", "AG") & Row("x", "0", "0", "3", "4", "CG") &
                      Row("x", "1", "0", "1", "4", "AGCG") & Row("x", "0", "1", "5", "5", "U") &
                      Row("x", "0", "1", "3", "5", "CGU"), f.TextBox11.Text)
+        f.TextBox10.Text = ">q" & vbLf & "AG""GC"
+        f.Button15.PerformClick()
+        Assert.Equal("name	5'	3'	from	to	sequence" & nl &
+                     Row("q", "1", "0", "1", "2", "AG") & Row("q", "0", "0", "3", "4", """""G") &
+                     Row("q", "1", "0", "1", "4", "AG""""G") & Row("q", "0", "1", "5", "5", "C") &
+                     Row("q", "0", "1", "3", "5", """""GC"), f.TextBox11.Text)
     End Sub
 
     <Fact>
@@ -61,11 +67,19 @@ Public Class DigestionAndFastaTests
         f.NumericUpDown5.Value = 3
         f.TextBox10.Text = ">y" & vbLf & "AGCUAAC"
         f.Button15.PerformClick()
-        f.NumericUpDown5.Value = 1
+        Dim first As String = f.TextBox11.Text
+        ' A too-short last fragment still gives its adjacent-fragment row the 3' flag.
         f.RadioButton12.PerformClick()
+        f.NumericUpDown5.Value = 2
+        f.TextBox10.Text = ">y" & vbLf & "AGCGU"
+        f.Button15.PerformClick()
+        f.NumericUpDown5.Value = 1
         Assert.Equal("name	5'	3'	from	to	sequence" & nl &
                      Row("y", "1", "0", "1", "3", "AGC") & Row("y", "1", "0", "1", "4", "AGCU") &
-                     Row("y", "0", "1", "5", "7", "AAC") & Row("y", "0", "1", "4", "7", "UAAC"), f.TextBox11.Text)
+                     Row("y", "0", "1", "5", "7", "AAC") & Row("y", "0", "1", "4", "7", "UAAC"), first)
+        Assert.Equal("name	5'	3'	from	to	sequence" & nl &
+                     Row("y", "1", "0", "1", "2", "AG") & Row("y", "0", "0", "3", "4", "CG") &
+                     Row("y", "1", "0", "1", "4", "AGCG") & Row("y", "0", "1", "3", "5", "CGU"), f.TextBox11.Text)
     End Sub
 
     <Fact>
@@ -109,6 +123,9 @@ Public Class DigestionAndFastaTests
         f.Button19.PerformClick()
         f.CheckBox7.Checked = False
         Assert.Equal(">a" & nl & "AAACGT" & nl & ">b" & nl & "ACC" & nl, f.TextBox13.Text)
+        f.TextBox12.Text = ">a" & vbLf & ">b" & vbLf & "ACG"
+        f.Button19.PerformClick()
+        Assert.Equal(">a" & nl & nl & ">b" & nl & "CGU" & nl, f.TextBox13.Text)
     End Sub
 
     <Fact>

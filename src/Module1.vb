@@ -17,8 +17,9 @@ Module Module1
     Public Sub readfasta(ByVal str1 As String)
         Dim str2() As String
 
-        ' Empty input returns at once, so RNAseq and RNAseq_num keep the earlier content.
+        ' Empty input returns at once with no entries.
         If str1.Length < 1 Then
+            RNAseq_num = 0
             Return
         End If
 

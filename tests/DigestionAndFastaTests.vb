@@ -126,6 +126,9 @@ Public Class DigestionAndFastaTests
         f.TextBox12.Text = ">a" & vbLf & ">b" & vbLf & "ACG"
         f.Button19.PerformClick()
         Assert.Equal(">a" & nl & nl & ">b" & nl & "CGU" & nl, f.TextBox13.Text)
+        f.TextBox12.Text = ""
+        f.Button19.PerformClick()
+        Assert.Equal("", f.TextBox13.Text)
     End Sub
 
     <Fact>

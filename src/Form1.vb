@@ -339,7 +339,7 @@ Partial Public Class Form1
         Dim lengthSS As Integer
         Dim eleC(210) As Integer
         Dim lenT As Integer
-        Dim Tcount As Integer
+        Dim Ccount As Integer
         Dim eleCC As Integer
         Dim eleH As Integer
         Dim eleN As Integer
@@ -378,7 +378,7 @@ Partial Public Class Form1
         eleC(205) = lengthSS - str1.Length
 
         lenT = eleC(201) + eleC(202) + eleC(203) + eleC(204) + eleC(205)
-        Tcount = eleC(202)
+        Ccount = eleC(202)
 
         'module for LNA
 
@@ -451,8 +451,8 @@ Partial Public Class Form1
             eleCC += lenT
             eleH += lenT * 2
         End If
-        eleCC += Tcount
-        eleH += Tcount * 2
+        eleCC += Ccount
+        eleH += Ccount * 2
 
         eleH += -1 * (ccche_sum - 1)
         eleO += 2 * (ccche_sum - 1)

@@ -130,7 +130,7 @@ Partial Public Class Form1
         Dim i As Integer        'counter for genes
         Dim j As Integer        'counter for modifications
         Dim m As Integer        'temporary counter for base length
-        Dim int_preCide As Integer
+        Dim int_trim As Integer
         Dim blockP As Boolean = False
         Dim eleC(210) As Integer
         Dim eleCC As Integer
@@ -145,12 +145,12 @@ Partial Public Class Form1
         Dim lengthSS As Integer
 
         'when "removing S from 5' end is is checked
-        int_preCide = CInt(NumericUpDown4.Value)
+        int_trim = CInt(NumericUpDown4.Value)
         ' Characters are trimmed from the end of the line: with 2, "ACGTA" becomes "ACG". A line
         ' no longer than the trim count becomes empty and prints a blank row.
-        If int_preCide > 0 Then
-            If str1.Length > int_preCide Then
-                str1 = str1.Remove(str1.Length - int_preCide)
+        If int_trim > 0 Then
+            If str1.Length > int_trim Then
+                str1 = str1.Remove(str1.Length - int_trim)
             Else
                 str1 = ""
             End If

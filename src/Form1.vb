@@ -141,7 +141,7 @@ Partial Public Class Form1
         Dim eleS As Integer
         Dim eleSe As Integer
         Dim num As Integer = 0
-        Dim ccche_sum As Integer = 0
+        Dim basesum As Integer = 0
         Dim lengthSS As Integer
 
         'when "removing S from 5' end is is checked
@@ -243,7 +243,7 @@ Partial Public Class Form1
             eleP += modb(numofmod + i - 200).eleP * eleC(i)
             eleS += modb(numofmod + i - 200).eleS * eleC(i)
             eleSe += modb(numofmod + i - 200).eleSe * eleC(i)
-            ccche_sum += eleC(i)
+            basesum += eleC(i)
         Next
 
         For j = 1 To numofmod
@@ -254,17 +254,17 @@ Partial Public Class Form1
             eleP += modb(j).eleP * eleC(j)
             eleS += modb(j).eleS * eleC(j)
             eleSe += modb(j).eleSe * eleC(j)
-            ccche_sum += eleC(j)
+            basesum += eleC(j)
         Next
 
         ' Index 1 takes one O off every counted residue, including the extra A or U residues.
-        If ComboBox2.SelectedIndex = 1 Then eleO -= ccche_sum
+        If ComboBox2.SelectedIndex = 1 Then eleO -= basesum
         ' n counted residues give n - 1 linkages, each adding one P and two O and removing one H.
         ' For 20 residues that is P +19, O +38, H -19. With no residue counted this gives P -1,
         ' which the P > 0 test below leaves out of the formula.
-        eleH += -1 * (ccche_sum - 1)
-        eleO += 2 * (ccche_sum - 1)
-        eleP += ccche_sum - 1
+        eleH += -1 * (basesum - 1)
+        eleO += 2 * (basesum - 1)
+        eleP += basesum - 1
 
         'H、RED
         Dim CA As Integer = 0
@@ -347,7 +347,7 @@ Partial Public Class Form1
         Dim eleP As Integer
         Dim eleS As Integer
         Dim eleSe As Integer
-        Dim ccche_sum As Integer = 0
+        Dim basesum As Integer = 0
 
         ' An empty line still yields an empty row, so output rows stay aligned with input lines.
         If str1.Length = 0 Then
@@ -438,13 +438,13 @@ Partial Public Class Form1
             eleP += modb(numofmod + i - 200).eleP * eleC(i)
             eleS += modb(numofmod + i - 200).eleS * eleC(i)
             eleSe += modb(numofmod + i - 200).eleSe * eleC(i)
-            ccche_sum += eleC(i)
+            basesum += eleC(i)
         Next
 
         ' Every residue loses one O here. Each uppercase residue then gains one C and one O back,
         ' ENA adds a further C and two H per uppercase residue, and each uppercase C adds one C
         ' and two H. Example, LNA "ACg": C +3, H +2, O -1 before the linkage terms.
-        eleO -= ccche_sum
+        eleO -= basesum
         eleCC += lenT
         eleO += lenT
         If sBasetype = "ENA" Then
@@ -454,9 +454,9 @@ Partial Public Class Form1
         eleCC += Ccount
         eleH += Ccount * 2
 
-        eleH += -1 * (ccche_sum - 1)
-        eleO += 2 * (ccche_sum - 1)
-        eleP += ccche_sum - 1
+        eleH += -1 * (basesum - 1)
+        eleO += 2 * (basesum - 1)
+        eleP += basesum - 1
 
         strbuf += vbTab + "C" + CStr(eleCC) + "H" + CStr(eleH) + "N" + CStr(eleN) + "O" + CStr(eleO)
 

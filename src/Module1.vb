@@ -209,27 +209,27 @@ Module Module1
             tempO = tempO + 3
             tempP = tempP + 1
 
-            Dim temp As Decimal
-            Dim tempOH As Decimal
+            Dim massMono As Decimal
+            Dim massAve As Decimal
 
-            temp = Form1.mwC(0) * tempC
-            temp = temp + Form1.mwH(0) * tempH
-            temp = temp + Form1.mwN(0) * tempN
-            temp = temp + Form1.mwO(0) * tempO
-            temp = temp + Form1.mwP(0) * tempP
-            temp = temp + Form1.mwS(0) * tempS
-            temp = temp + Form1.mwSe(0) * tempSe
+            massMono = Form1.mwC(0) * tempC
+            massMono = massMono + Form1.mwH(0) * tempH
+            massMono = massMono + Form1.mwN(0) * tempN
+            massMono = massMono + Form1.mwO(0) * tempO
+            massMono = massMono + Form1.mwP(0) * tempP
+            massMono = massMono + Form1.mwS(0) * tempS
+            massMono = massMono + Form1.mwSe(0) * tempSe
 
-            tempOH = Form1.mwC(1) * tempC
-            tempOH = tempOH + Form1.mwH(1) * tempH
-            tempOH = tempOH + Form1.mwN(1) * tempN
-            tempOH = tempOH + Form1.mwO(1) * tempO
-            tempOH = tempOH + Form1.mwP(1) * tempP
-            tempOH = tempOH + Form1.mwS(1) * tempS
-            tempOH = tempOH + Form1.mwSe(1) * tempSe
+            massAve = Form1.mwC(1) * tempC
+            massAve = massAve + Form1.mwH(1) * tempH
+            massAve = massAve + Form1.mwN(1) * tempN
+            massAve = massAve + Form1.mwO(1) * tempO
+            massAve = massAve + Form1.mwP(1) * tempP
+            massAve = massAve + Form1.mwS(1) * tempS
+            massAve = massAve + Form1.mwSe(1) * tempSe
 
-            resul(1) = temp
-            resul(2) = tempOH
+            resul(1) = massMono
+            resul(2) = massAve
 
             Return """" & resul(0) & """" & vbTab & """" & resul(1) & """" & vbTab & """" & resul(2) & """"
         End If

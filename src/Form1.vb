@@ -267,25 +267,26 @@ Partial Public Class Form1
         eleP += basesum - 1
 
         'H、RED
-        Dim CA As Integer = 0
-        Dim CD As Integer = 0
+        Dim phosphate As Integer = 0
+        Dim water As Integer = 0
         If RadioButton4.Checked = True Then
-            CA += 1
-            CD += 1
+            phosphate += 1
+            water += 1
         End If
         If RadioButton6.Checked = True Then
-            CA += 1
-            CD += 1
+            phosphate += 1
+            water += 1
         ElseIf RadioButton7.Checked = True Then
-            CA += 1
-            CD += 2
+            phosphate += 1
+            water += 2
         End If
 
-        ' With one of RadioButton4 or RadioButton6 checked, CA = CD = 1, giving H +1, O +3, P +1.
-        ' RadioButton7 gives CA = 1, CD = 2, so H -1, O +2, P +1.
-        eleH += CA * 3 - CD * 2
-        eleO += CA * 4 - CD
-        eleP += CA
+        ' Each phosphate adds H3PO4 and each water removes H2O. With one of RadioButton4 or
+        ' RadioButton6 checked, phosphate = water = 1, giving H +1, O +3, P +1. RadioButton7 gives
+        ' phosphate = 1, water = 2, so H -1, O +2, P +1.
+        eleH += phosphate * 3 - water * 2
+        eleO += phosphate * 4 - water
+        eleP += phosphate
         ' C, H, N and O are always written, even at zero; P, S and Se only when positive.
         strBuffer.Append(vbTab + "C" + CStr(eleCC) + "H" + CStr(eleH) + "N" + CStr(eleN) + "O" + CStr(eleO))
 

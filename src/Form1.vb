@@ -77,10 +77,10 @@ Partial Public Class Form1
                     sb.Append(Str(modb(k).number) + " " + modb(k).tradexp)
 
                     ' Rows whose symbol converts to the NUL character are listed without a symbol.
-                    If CStr(modb(k).chr1) = vbNullChar Then
+                    If modb(k).chr1 = vbNullChar Then
                         sb.AppendLine()
                     Else
-                        sb.AppendLine(" " + CStr(modb(k).chr1))
+                        sb.AppendLine(" " + modb(k).chr1)
                     End If
 
                     k += 1
@@ -215,7 +215,7 @@ Partial Public Class Form1
                 If blockP = False Then
                     num += 1
                     If CheckBox2.Checked = False Then
-                        MsgBox("未定義の文字 " + CStr(str1(i)))
+                        MsgBox("未定義の文字 " + str1(i))
                     End If
                 End If
                 blockP = False
@@ -513,7 +513,7 @@ Partial Public Class Form1
         If CheckBox3.Checked Then
             ' With CheckBox3 checked, lines starting with ">" pass through unchanged as headers
             ' and dashes are kept. Otherwise dashes are removed.
-            If CStr(str1(0)) = ">" Then
+            If str1(0) = ">"c Then
                 TextBox2.Text += str1 + vbCrLf
                 Exit Sub
             End If
@@ -568,7 +568,7 @@ Partial Public Class Form1
                         If CheckBox1.Checked = False Then
                             ' The position is 1-based in the line after uppercasing and removal of
                             ' spaces and dashes. The character is still copied unchanged.
-                            MsgBox("未定義の文字: " + Str(i + 1) + "文字目 " + CStr(str1(i)))
+                            MsgBox("未定義の文字: " + Str(i + 1) + "文字目 " + str1(i))
                         End If
                     End If
             End Select
@@ -576,7 +576,7 @@ Partial Public Class Form1
                 strbuf += chr2
                 chr2 = vbNullChar
             Else
-                strbuf += CStr(str1(i))
+                strbuf += str1(i)
             End If
             ' Resetting here keeps one mapped character from carrying over to the next.
             blockP = False
@@ -613,7 +613,7 @@ Partial Public Class Form1
         End If
 
         If CheckBox3.Checked Then
-            If CStr(str1(0)) = ">" Then
+            If str1(0) = ">"c Then
                 TextBox2.Text += str1 + vbCrLf
                 Exit Sub
             End If
@@ -664,7 +664,7 @@ Partial Public Class Form1
 
                     If blockP = False Then
                         If CheckBox1.Checked = False Then
-                            MsgBox("未定義の文字: " + Str(i + 1) + "文字目 " + CStr(str1(i)))
+                            MsgBox("未定義の文字: " + Str(i + 1) + "文字目 " + str1(i))
                         End If
                     End If
             End Select
@@ -672,7 +672,7 @@ Partial Public Class Form1
                 strbuf += chr2
                 chr2 = vbNullChar
             Else
-                strbuf += CStr(str1(i))
+                strbuf += str1(i)
             End If
             blockP = False
         Next
@@ -695,7 +695,7 @@ Partial Public Class Form1
 
                 If CheckBox3.Checked = True Then
 
-                    If CStr(linesC(i)(0)) = ">" Then
+                    If linesC(i)(0) = ">"c Then
                         strbuf += linesC(i) + vbCrLf
                     Else
                         strbuf += linesC(i).Replace("U", "T") + vbCrLf
@@ -726,7 +726,7 @@ Partial Public Class Form1
             If linesC(i).Length > 0 Then
 
                 If CheckBox3.Checked = True Then
-                    If CStr(linesC(i)(0)) = ">" Then
+                    If linesC(i)(0) = ">"c Then
                         strbuf += linesC(i) + vbCrLf
                     Else
                         strbuf += linesC(i).Replace("T", "U") + vbCrLf

@@ -336,7 +336,6 @@ Partial Public Class Form1
 
         Dim i As Integer        'counter
         Dim strbuf As String = "" 'buffer
-        Dim int_chr As Integer
         Dim lengthSS As Integer
         Dim eleC(210) As Integer
         Dim lenT As Integer
@@ -355,8 +354,6 @@ Partial Public Class Form1
             TextBox9.Text += vbCrLf
             Exit Sub
         End If
-
-        lengthSS = str1.Length
 
         lengthSS = str1.Length
         str1 = str1.Replace("A", "")

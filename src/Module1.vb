@@ -252,7 +252,7 @@ Module Module1
     Public Sub cutRNA(ByVal strCutBase As String, ByVal strSeq1 As String, ByVal strName As String, ByVal bKakko As Boolean)
         If String.IsNullOrEmpty(strSeq1) Then Return
         Dim strBuffer1, strBuffer2 As String
-        Dim i, j, k, l, n, L0, L1 As Integer
+        Dim i, j, k, l, L0, L1 As Integer
         Dim m As Integer = Convert.ToInt32(Form1.NumericUpDown5.Value)
 
         strBuffer1 = ""

@@ -5,7 +5,7 @@ Imports System.Text
 ''' to RNAseq_num.
 ''' </summary>
 Module Module1
-    Friend RNAseq(,) As String = New String(-1, -1) {}
+    Friend RNAseq(,) As String
     Friend RNAseq_num As Integer
 
     'readfasta

@@ -121,7 +121,7 @@ Module Module1
     ''' out, and a mass from each of the two weight tables.
     ''' </summary>
     Public Function basecomposition(ByVal str1 As String) As String
-        Dim resul(2) As String
+        Dim result(2) As String
         Dim seqleng As Integer = str1.Length
         Dim ib As Integer
         Dim bb As String = ""
@@ -137,10 +137,10 @@ Module Module1
 
         ' An empty fragment gives the same three fields but without quotes.
         If seqleng = 0 Then
-            resul(0) = ""
-            resul(1) = 0
-            resul(2) = 0
-            Return resul(0) & vbTab & resul(1) & vbTab & resul(2)
+            result(0) = ""
+            result(1) = 0
+            result(2) = 0
+            Return result(0) & vbTab & result(1) & vbTab & result(2)
         Else
             str1 = str1.Replace("A", "")
             ' Each count is the drop in length after removing that base. Other characters are not
@@ -170,7 +170,7 @@ Module Module1
                 bb = bb & "U" & tempnum(205)
             End If
 
-            resul(0) = bb
+            result(0) = bb
 
             ' A, C, G and U take their element counts from modb at numofmod + 1, + 2, + 3 and + 5.
             ib = 201
@@ -228,10 +228,10 @@ Module Module1
             massAve = massAve + Form1.mwS(1) * tempS
             massAve = massAve + Form1.mwSe(1) * tempSe
 
-            resul(1) = massMono
-            resul(2) = massAve
+            result(1) = massMono
+            result(2) = massAve
 
-            Return """" & resul(0) & """" & vbTab & """" & resul(1) & """" & vbTab & """" & resul(2) & """"
+            Return """" & result(0) & """" & vbTab & """" & result(1) & """" & vbTab & """" & result(2) & """"
         End If
     End Function
     ''' <summary>

@@ -124,7 +124,7 @@ Module Module1
         Dim result(2) As String
         Dim seqleng As Integer = str1.Length
         Dim ib As Integer
-        Dim bb As String = ""
+        Dim composition As String = ""
         Dim tempnum(210) As Integer
         Dim tempC As Integer
         Dim tempH As Integer
@@ -158,19 +158,19 @@ Module Module1
             seqleng = str1.Length
 
             If tempnum(201) <> 0 Then
-                bb = bb & "A" & tempnum(201)
+                composition = composition & "A" & tempnum(201)
             End If
             If tempnum(202) <> 0 Then
-                bb = bb & "C" & tempnum(202)
+                composition = composition & "C" & tempnum(202)
             End If
             If tempnum(203) <> 0 Then
-                bb = bb & "G" & tempnum(203)
+                composition = composition & "G" & tempnum(203)
             End If
             If tempnum(205) <> 0 Then
-                bb = bb & "U" & tempnum(205)
+                composition = composition & "U" & tempnum(205)
             End If
 
-            result(0) = bb
+            result(0) = composition
 
             ' A, C, G and U take their element counts from modb at numofmod + 1, + 2, + 3 and + 5.
             ib = 201
